@@ -1,0 +1,3 @@
+Public Class Info
+
+End Class
