@@ -116,7 +116,7 @@ Public Class Form1
                     ' In list mode nothing is removed, so a parent still holds its empty children.
                     ' Only the innermost empty folders are listed.
                     If (loeschen = True) Then System.IO.Directory.Delete(Pfad)
-                    If CheckBox1.Checked = True Then Info.RichTextBox1.AppendText(vbNewLine & "lösche Ordner: " & Pfad)
+                    If CheckBox1.Checked = True Then Info.RichTextBox1.AppendText(vbNewLine & "lösche Ordner: " & Pfad & vbNewLine)
                     gelord += 1
                     rundeO += 1
                 Catch ex As Exception
