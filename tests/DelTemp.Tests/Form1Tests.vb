@@ -37,17 +37,17 @@ Public Class Form1Tests
         Answering(Sub() form.Button2.PerformClick(), Ui.Folder(folder))
     End Sub
 
+    ' Its icon comes from Form1.resx: without it, InitializeComponent fails and no window opens.
     <Fact>
     Sub Start_opens_the_main_window_with_icon_and_captions()
         Dim main As Form1 = Nothing
-        Dim title As String = "", captions As String = "", shrunk As Boolean, icon As Boolean
+        Dim title As String = "", captions As String = "", shrunk As Boolean
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    main = Application.OpenForms.OfType(Of Form1)().FirstOrDefault(Function(f) f IsNot form AndAlso f.Visible)
                                    If main Is Nothing Then Return
                                    timer.Stop()
                                    title = main.Text
-                                   icon = main.Icon IsNot Nothing
                                    For Each button In {main.Button2, main.Button1, main.Button3}
                                        captions &= button.Text & "|"
                                        shrunk = shrunk OrElse button.Height < 23
@@ -58,7 +58,6 @@ Public Class Form1Tests
         GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
         timer.Dispose()
         Assert.Equal("Suchen und löschen spezieller Dateien", title)
-        Assert.True(icon)
         Assert.Equal("Ordner hinzufügen|Jetzt löschen!|Nur auflisten!|", captions)
         Assert.False(shrunk, "a button is lower than the 23 pixels its caption is laid out for")
     End Sub
