@@ -106,8 +106,8 @@ Public Class Form1Tests
     Sub Nur_auflisten_lists_old_files_and_empty_folders_in_the_details_window_and_deletes_nothing()
         Dim files = {Make("eins/alt.tmp", 5), Make("eins/neu.tmp"), Make("zwei/alt.log", 5), Make("zwei/neu.log")}
         Dim leer = {Dir("eins/leer"), Dir("zwei/leer")}
-        AddFolder(Path.Combine(work, "eins"))
-        AddFolder(Path.Combine(work, "zwei"))
+        AddFolder(Dir("eins"))
+        AddFolder(Dir("zwei"))
         form.CheckBox1.Checked = True
         Assert.Equal({"Gefundene Dateien und Ordner:"}, Answering(Sub() form.Button3.PerformClick(), Ok))
         Dim details = Application.OpenForms.OfType(Of Info)().Single()
@@ -123,8 +123,8 @@ Public Class Form1Tests
     <Fact>
     Sub The_red_X_stops_a_running_delete()
         Dim alt = {Make("eins/alt.tmp", 5), Make("zwei/alt.tmp", 5)}
-        AddFolder(Path.Combine(work, "eins"))
-        AddFolder(Path.Combine(work, "zwei"))
+        AddFolder(Dir("eins"))
+        AddFolder(Dir("zwei"))
         ' The user clicks the X as soon as the first folder is shown as the current one.
         AddHandler form.Label8.TextChanged, Sub() If form.Label8.Text <> "" Then form.Button4.PerformClick()
         Answering(Sub() form.Button1.PerformClick(), Ok)
