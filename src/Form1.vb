@@ -54,7 +54,8 @@ Public Class Form1
             End If
             ' Searches every subfolder. The full list is built before the loop starts, so a stop
             ' request only takes effect once this call returns.
-            Dim fileInfos() As System.IO.FileInfo = ordner.GetFiles(searchPattern, System.IO.SearchOption.AllDirectories)
+            Dim fileInfos As New List(Of System.IO.FileInfo)
+            CollectFiles(ordner, searchPattern, fileInfos)
             For Each datei As System.IO.FileInfo In fileInfos
 
                 If anhalten = True Then Exit For
@@ -98,6 +99,18 @@ Public Class Form1
             If CheckBox_ordner.Checked = True Then SearchAndDestroy(path)
         End If
     End Function
+
+    ' Adds the files of ordner and of every subfolder below it that match searchPattern. A folder
+    ' that can't be read is skipped with everything below it, and the run goes on.
+    Private Sub CollectFiles(ByVal ordner As System.IO.DirectoryInfo, ByVal searchPattern As String, ByVal fileInfos As List(Of System.IO.FileInfo))
+        Try
+            fileInfos.AddRange(ordner.GetFiles(searchPattern))
+            For Each unterordner As System.IO.DirectoryInfo In ordner.GetDirectories()
+                CollectFiles(unterordner, searchPattern, fileInfos)
+            Next
+        Catch ex As Exception
+        End Try
+    End Sub
 
     Private Sub SearchAndDestroy(Pfad As String)
         ' Goes depth first. A folder whose subfolders were all removed is empty when checked
