@@ -148,7 +148,7 @@ Public Class Form1
         Dim fdia As New FolderBrowserDialog
         fdia.Description = "Zielordner auswählen..."
         Try
-            fdia.RootFolder = ListBox1.Items.Add(fdia.SelectedPath)
+            fdia.RootFolder = Environment.SpecialFolder.Desktop
         Catch ex As Exception
         End Try
         If fdia.ShowDialog() = Windows.Forms.DialogResult.OK Then

@@ -63,10 +63,13 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Sub Ordner_hinzufuegen_adds_the_chosen_folder()
-        Dim eins = Dir("eins")
-        AddFolder(eins)
-        Assert.Equal({eins}, form.ListBox1.Items.Cast(Of String)())
+    Sub Ordner_hinzufuegen_adds_each_chosen_folder_and_nothing_when_cancelled()
+        Dim folders = {Dir("eins"), Dir("zwei"), Dir("drei")}
+        AddFolder(folders(0))
+        Answering(Sub() form.Button2.PerformClick())
+        AddFolder(folders(1))
+        AddFolder(folders(2))
+        Assert.Equal(folders, form.ListBox1.Items.Cast(Of String)())
     End Sub
 
     <Fact>
