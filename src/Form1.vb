@@ -141,7 +141,7 @@ Public Class Form1
                 End If
             End If
         End If
-        Label_gelord.Text = gelord + 1
+        Label_gelord.Text = gelord
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -157,7 +157,7 @@ Public Class Form1
             If siFolder.Length > 3 Then
                 ListBox1.Items.Add(siFolder)
             End If
-            For i As Integer = 0 To ListBox1.Items.Count - 1
+            For i As Integer = ListBox1.Items.Count - 1 To 0 Step -1
                 Try
                     If ListBox1.Items(i).ToString = "" Then ListBox1.Items.Remove(ListBox1.Items(i))
                 Catch ex As Exception
@@ -172,6 +172,8 @@ Public Class Form1
         Try
             Dim writer As System.IO.StreamWriter
             ' Rewrites the currently loaded list file so it matches the list box after removal.
+            ' "x" means that no list file has been loaded or saved yet.
+            If opendatei = "x" Then Exit Try
             writer = My.Computer.FileSystem.OpenTextFileWriter(opendatei, False)
             For i As Integer = 0 To ListBox1.Items.Count - 1
                 writer.WriteLine(ListBox1.Items(i).ToString)
@@ -213,6 +215,7 @@ Public Class Form1
                 Label_geldat.Text = dateien
                 Label_gelord.Text = gelord
                 Application.DoEvents()
+                If anhalten = True Then Exit For
             End If
         Next
         Label8.Text = ""
@@ -289,12 +292,14 @@ Public Class Form1
                     Next
                     System.IO.File.WriteAllText(opendatei, ganze)
                 Catch ex As Exception
+                    MessageBox.Show("Fehler beim Schreiben der Konfigurationsdatei. : " & ex.Message, "Die Konfiguration wurde nicht gespeichert!")
                 End Try
                 Try
                     ' Same order as the loader reads it: days, pattern, checkbox state.
                     Dim st As String() = {NumericUpDown1.Value.ToString, TextBox1.Text, CheckBox_ordner.CheckState.ToString}
                     System.IO.File.WriteAllLines(opendatei & ".config", st)
                 Catch ex As Exception
+                    MessageBox.Show("Fehler beim Schreiben der Konfigurationsdatei. : " & ex.Message, "Die Konfiguration wurde nicht gespeichert!")
                 End Try
             End If
         End If
