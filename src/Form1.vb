@@ -62,7 +62,7 @@ Public Class Form1
                 ' Age is counted from creation time in whole days, and the count must be strictly
                 ' greater than the setting. With a setting of 2, a file created 2 days 23 hours
                 ' ago gives Days = 2 and is kept; it needs 3 full days.
-                If (New Decimal((fordner - datei.CreationTime).Days)) > NumericUpDown1.Value Then
+                If (fordner - datei.CreationTime).Days > NumericUpDown1.Value Then
                     Try
                         If (loeschen = True) Then
                             My.Computer.FileSystem.DeleteFile(datei.FullName)
@@ -254,8 +254,8 @@ Public Class Form1
                     For i As Integer = 0 To array2.Count() - 1
                         ' Lines of 3 characters or fewer are dropped. This skips the blank first
                         ' line that saving writes.
-                        If array2(i).ToString.Length > 3 Then
-                            ListBox1.Items.Add(array2(i).ToString)
+                        If array2(i).Length > 3 Then
+                            ListBox1.Items.Add(array2(i))
                         End If
                     Next
                 End If
@@ -278,8 +278,7 @@ Public Class Form1
 
         If saveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             ' Opening and closing creates or empties the file before it is written.
-            Dim fs As IO.Stream = saveFileDialog1.OpenFile
-            fs.Close()
+            saveFileDialog1.OpenFile().Close()
             opendatei = saveFileDialog1.FileName
             If opendatei IsNot Nothing Then
                 Dim ganze As String
